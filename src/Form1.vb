@@ -149,11 +149,11 @@ Public Class Form1
 
     '传入路径返回文件名        
     Public Function finename(ByVal x As String) As String
-        Return Microsoft.VisualBasic.Right(x, x.Length - InStrRev(x, "\"))
+        Return Microsoft.VisualBasic.Right(x, x.Length - InStrRev(x, IO.Path.DirectorySeparatorChar))
     End Function
     '传入路径返回文件路径
     Public Function finelj(ByVal x As String) As String
-        Return Microsoft.VisualBasic.Left(x, InStrRev(x, "\"))
+        Return Microsoft.VisualBasic.Left(x, InStrRev(x, IO.Path.DirectorySeparatorChar))
     End Function
 
     Public Sub kaishi()
