@@ -56,8 +56,8 @@ Public Class SearchTests
     <InlineData("RadioButton4", "report.*", "report.txt report_final.doc")>
     <InlineData("RadioButton4", "note", "")>
     Public Sub OptionsNarrowTheMatch(optionName As String, keyword As String, expected As String)
-        Dim control = CType(GetType(Form1).GetProperty(optionName, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), ButtonBase)
-        CallByName(control, "Checked", CallType.Set, True)
+        Dim control As Object = form.Controls.Find(optionName, True)(0)
+        control.Checked = True
         Assert.Equal(expected.Split({" "c}, StringSplitOptions.RemoveEmptyEntries), Search(keyword))
     End Sub
 
