@@ -40,7 +40,12 @@ Public Class Form1
             End If
 
             If RadioButton3.Checked = False Then  '正则表达式
-                r = New Regex(TextBox1.Text)
+                Try
+                    r = New Regex(TextBox1.Text)
+                Catch ex As ArgumentException
+                    MessageBox.Show("正则表达式有误：" + ex.Message, "错误！", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return
+                End Try
             End If
 
             th1 = New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf sousuo))
@@ -65,7 +70,7 @@ Public Class Form1
             '当前文件的路径变量
             Dim fileName As String
             For Each fileName In fileEntries
-                Label5.Text = fileName '记录当前搜索目录更新到控件'
+                Invoke(New MethodInvoker(Sub() Label5.Text = fileName)) '记录当前搜索目录更新到控件'
                 If CheckBox2.Checked Then   '当选择文件名搜索：
                     Dim filaname_only As String   '分离出文件名
                     filaname_only = fileName
@@ -102,13 +107,16 @@ Public Class Form1
                     Dim date1 As Date
                     Dim date2 As Date
                     date1 = Me.DateTimePicker2.Value
-                    date2 = date1.Date       '设定搜索结束时间
+                    date2 = date1.Date.AddDays(1)       '设定搜索结束时间，含结束当天
                     If Not (date2.CompareTo(IO.File.GetLastAccessTime(fileName)) > 0 AndAlso Me.DateTimePicker1.Value.Date.CompareTo(IO.File.GetLastAccessTime(fileName)) < 0) Then '判断这个文件的日期是否在范围之内
                         Continue For                                        '如果不在范围之内则跳过
                     End If
                 End If
 
-                ProceseFile(fileName)
+                Try
+                    Invoke(New Action(Of String)(AddressOf ProceseFile), fileName) '在窗体线程上添加，免与菜单操作同时改动列表
+                Catch ex As Exception
+                End Try
             Next
             
             '再搜索目录下所有的目录以此类推        
@@ -123,12 +131,12 @@ Public Class Form1
     End Sub
 
     Sub ProceseFile(ByVal path As String)       '添加到listview1，
-        imlist.Images.Add(GetItemBitmap.GetIcon(path)) '获取系统图标
+        imlist.Images.Add(path, GetItemBitmap.GetIcon(path)) '获取系统图标，以路径为键
         Dim i As Integer = ListView1.Items.Count
         ListView1.SmallImageList = imlist '将所有图像添加到listview'
         ListView1.Items.Add(finename(path))
         mllist.Add(path)
-        ListView1.Items(i).ImageIndex = i
+        ListView1.Items(i).ImageKey = path
         Dim f As New System.IO.FileInfo(path)
         ListView1.Items(i).SubItems.Add(CStr(f.Length))
         ListView1.Items(i).SubItems.Add(CStr(File.GetLastAccessTime(path)))
@@ -143,7 +151,7 @@ Public Class Form1
                 ProceseDirectory(itx, TextBox1.Text)
             Next
         End If
-        jieshu()
+        Invoke(New MethodInvoker(AddressOf jieshu))
         th1.Abort()
     End Sub
 
@@ -303,14 +311,16 @@ Public Class Form1
                 mllist.RemoveAt(index)
                 imlist.Images.RemoveAt(index)
             Catch ex As Exception
+                MessageBox.Show("删除失败：" + ex.Message, "错误！", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
 
     Private Sub 重命名ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 重命名ToolStripMenuItem.Click
         Try
-            ListView1.Items(ListView1.SelectedIndices.Item(0)).Text = InputBox("请输入新文件名", "输入")
-            My.Computer.FileSystem.RenameFile(mllist(ListView1.SelectedIndices.Item(0)), ListView1.Items(ListView1.SelectedIndices.Item(0)).Text)
+            Dim newName As String = InputBox("请输入新文件名", "输入")
+            My.Computer.FileSystem.RenameFile(mllist(ListView1.SelectedIndices.Item(0)), newName)
+            ListView1.Items(ListView1.SelectedIndices.Item(0)).Text = newName
             mllist(ListView1.SelectedIndices.Item(0)) = finelj(mllist(ListView1.SelectedIndices.Item(0))) + ListView1.Items(ListView1.SelectedIndices.Item(0)).Text
         Catch ex As Exception
         End Try

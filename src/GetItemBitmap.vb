@@ -59,6 +59,7 @@ Public Class GetItemBitmap
         ' SHGFI_ICON returns the handle in myShFi.hIcon, and SHGFI_SMALLICON picks the small size.
         myIcon = SHGetFileInfo(filename, 0, myShFi, Marshal.SizeOf(myShFi), SHGFI_ICON Or _
            SHGFI_SMALLICON)
+        If myIcon = IntPtr.Zero Then Return New Bitmap(16, 16) '取不到图标（如文件已不存在）时返回空白图标
         myIcon1 = Icon.FromHandle(myShFi.hIcon)
         myBitmap = myIcon1.ToBitmap
         ' Icon.FromHandle takes no ownership, so the handle is freed here, and only after ToBitmap

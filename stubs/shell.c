@@ -31,10 +31,12 @@ typedef struct {
     void *hIcon, *hProcess;
 } SHELLEXECUTEINFO;
 
-/* Hands out a blank small icon for any path. */
+/* Hands out a blank small icon for a path that exists, and fails (0, no icon) for one that doesn't. */
 void *SHGetFileInfo(const char *path, unsigned int attributes, SHFILEINFO *info, int size, unsigned int flags)
 {
     info->hIcon = NULL;
+    if (access(path, F_OK) != 0)
+        return NULL;
     GdipCreateBitmapFromScan0(16, 16, 0, PixelFormat32bppARGB, NULL, &info->hIcon);
     return info->hIcon;
 }

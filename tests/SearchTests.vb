@@ -68,12 +68,54 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub TimeRangeKeepsFilesLastAccessedBetweenThePickers()
-        File.SetLastAccessTime(Path.Combine(folder, "report.txt"), New Date(2020, 6, 1))
+    Public Sub TimeRangeKeepsFilesLastAccessedBetweenThePickersEndDayIncluded()
+        File.SetLastAccessTime(Path.Combine(folder, "report.txt"), New Date(2020, 6, 1, 12, 0, 0))
+        File.SetLastAccessTime(Path.Combine(folder, "Report2.TXT"), New Date(2020, 12, 31, 12, 0, 0))
         form.CheckBox1.Checked = True
         form.DateTimePicker1.Value = New Date(2020, 1, 1)
         form.DateTimePicker2.Value = New Date(2020, 12, 31)
+        Assert.Equal({"Report2.TXT", "report.txt"}, Search("report"))
+        form.DateTimePicker2.Value = New Date(2020, 6, 1)
+        form.DateTimePicker1.Value = New Date(2020, 6, 1)
+        form.kaishi()
         Assert.Equal({"report.txt"}, Search("report"))
+    End Sub
+
+    <Fact>
+    Public Sub SearchThreadAddsHitsOnTheWindowThreadOnly()
+        Dim worker As New Threading.Thread(Sub() form.ProceseDirectory(folder, "report"))
+        worker.Start()
+        Assert.False(worker.Join(1000))
+        Assert.Equal(0, form.ListView1.Items.Count)
+        Do While worker.IsAlive
+            Application.DoEvents()
+        Loop
+        Assert.Equal(3, form.ListView1.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BadRegexIsReportedAndStartsNoSearch()
+        form.RadioButton2.Checked = True
+        form.RadioButton4.Checked = True
+        form.TextBox1.Text = "report("
+        Dim caption As String = Nothing
+        Using timer As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       Dim shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(open) open IsNot form)
+                                       If shown Is Nothing Then Return
+                                       caption = shown.Text
+                                       shown.Close()
+                                   End Sub
+            timer.Start()
+            form.Button1.PerformClick()
+        End Using
+        Assert.Equal("错误！", caption)
+        Assert.Null(form.th1)
+    End Sub
+
+    <Fact>
+    Public Sub FileGoneSinceTheListingGetsABlankIcon()
+        Assert.Equal(New Drawing.Size(16, 16), GetItemBitmap.GetIcon(Path.Combine(folder, "gone.txt")).Size)
     End Sub
 
     <Fact>
