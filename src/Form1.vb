@@ -19,10 +19,6 @@ Public Class Form1
     ''' </summary>
     Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Control.CheckForIllegalCrossThreadCalls = False '不安全线程调用异常处理
-        Control.CheckForIllegalCrossThreadCalls = False
-        Control.CheckForIllegalCrossThreadCalls = False
-        Control.CheckForIllegalCrossThreadCalls = False
-        Control.CheckForIllegalCrossThreadCalls = False
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
