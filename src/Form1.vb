@@ -7,7 +7,7 @@ Public Class Form1
     Public th1 As System.Threading.Thread '启动线程 
     Dim imlist As New ImageList    '创建一个图像列表      
     Dim mllist As New List(Of String)    'list(of string)可视为能放入string的动态数组，不用dim redim 可随时增加子得我类型一致        
-    Dim starTime As Date    '记录开始时间        
+    Dim startTime As Date    '记录开始时间        
     Dim r As Regex 'Regex类可用于一般模式匹配中
 
     Private Sub Form1_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -59,7 +59,7 @@ Public Class Form1
     End Sub
 
 
-    Sub ProceseDirectory(ByVal targetDirectory As String, ByVal selectkey As String) '线程函数  
+    Sub ProcessDirectory(ByVal targetDirectory As String, ByVal selectkey As String) '线程函数  
         '先查询多个文件       
         Try
             Dim fileEntries As String() = Directory.GetFiles(targetDirectory) '列出目录targetdirectory下所有的文件到数组'
@@ -68,32 +68,32 @@ Public Class Form1
             For Each fileName In fileEntries
                 Invoke(New MethodInvoker(Sub() Label5.Text = fileName)) '记录当前搜索目录更新到控件'
                 If CheckBox2.Checked Then   '当选择文件名搜索：
-                    Dim filaname_only As String   '分离出文件名
-                    filaname_only = fileName
+                    Dim filename_only As String   '分离出文件名
+                    filename_only = fileName
                     If CheckBox4.Checked = False Then
-                        filaname_only = finename(fileName)
+                        filename_only = finename(fileName)
                     End If
                     If CheckBox3.Checked = False AndAlso RadioButton4.Checked = False Then '不区分大小写时，统一转换为大写
-                        filaname_only = UCase(filaname_only)
+                        filename_only = UCase(filename_only)
                         selectkey = UCase(selectkey)
                     End If
 
                     If RadioButton3.Checked Then   '当选择是普通查找方法
                         If CheckBox5.Checked = False Then      '不是模糊查询，包含关键字即匹配                     
-                            If InStr(filaname_only, selectkey) <= 0 Then 
+                            If InStr(filename_only, selectkey) <= 0 Then 
                                 '如果没有查找到，不是关键字，返回0
                                 Continue For
                             End If
                         Else                                                   '是模糊查询
-                            If filaname_only Like "*" + selectkey + "*" OrElse filaname_only Like selectkey + "*" OrElse filaname_only Like "*" + selectkey Then
+                            If filename_only Like "*" + selectkey + "*" OrElse filename_only Like selectkey + "*" OrElse filename_only Like "*" + selectkey Then
                             Else
                                 Continue For
                             End If
                         End If
                     Else   '如果是正则表达式,
-                        If r.Match(filaname_only).Length <> filaname_only.Length Then
-                            Debug.Print(r.Match(filaname_only).Length)
-                            Debug.Print(filaname_only.Length)
+                        If r.Match(filename_only).Length <> filename_only.Length Then
+                            Debug.Print(r.Match(filename_only).Length)
+                            Debug.Print(filename_only.Length)
                             Continue For
                         End If
                     End If
@@ -110,7 +110,7 @@ Public Class Form1
                 End If
 
                 Try
-                    Invoke(New Action(Of String)(AddressOf ProceseFile), fileName) '在窗体线程上添加，免与菜单操作同时改动列表
+                    Invoke(New Action(Of String)(AddressOf ProcessFile), fileName) '在窗体线程上添加，免与菜单操作同时改动列表
                 Catch ex As Exception
                 End Try
             Next
@@ -119,14 +119,14 @@ Public Class Form1
             Dim subdirectoryEntries As String() = Directory.GetDirectories(targetDirectory)     '列出目录targetdirectory以下的各个目录存入数组'
             Dim subdirectory As String
             For Each subdirectory In subdirectoryEntries
-                ProceseDirectory(subdirectory, selectkey) '循环返回自身函数，搜索到每个目录'
+                ProcessDirectory(subdirectory, selectkey) '循环返回自身函数，搜索到每个目录'
             Next
         Catch ex As Exception
         End Try
 
     End Sub
 
-    Sub ProceseFile(ByVal path As String)       '添加到listview1，
+    Sub ProcessFile(ByVal path As String)       '添加到listview1，
         imlist.Images.Add(path, GetItemBitmap.GetIcon(path)) '获取系统图标，以路径为键
         Dim i As Integer = ListView1.Items.Count
         ListView1.SmallImageList = imlist '将所有图像添加到listview'
@@ -139,12 +139,12 @@ Public Class Form1
     End Sub
 
     Private Sub sousuo()        '查找指定目录        
-        starTime = Now
+        startTime = Now
         If RadioButton1.Checked = True Then
-            ProceseDirectory(FolderBrowserDialog1.SelectedPath, TextBox1.Text)
+            ProcessDirectory(FolderBrowserDialog1.SelectedPath, TextBox1.Text)
         Else        '硬盘搜索，查找所有逻辑盘符            
             For Each itx As String In Directory.GetLogicalDrives()
-                ProceseDirectory(itx, TextBox1.Text)
+                ProcessDirectory(itx, TextBox1.Text)
             Next
         End If
         Invoke(New MethodInvoker(AddressOf jieshu))
@@ -171,7 +171,7 @@ Public Class Form1
     End Sub
 
     Public Sub jieshu()
-        Label5.Text = String.Format("一共用时{0}秒!", Now.Subtract(starTime).TotalSeconds)
+        Label5.Text = String.Format("一共用时{0}秒!", Now.Subtract(startTime).TotalSeconds)
         If ListView1.Items.Count > 0 Then
             MessageBox.Show("已全部搜索完毕！！", "恭喜！", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -324,7 +324,7 @@ Public Class Form1
 
     Private Sub 属性ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 属性ToolStripMenuItem.Click
         Try
-            getshuxing.ShowPropertie(Me.Handle, mllist(ListView1.SelectedIndices.Item(0)))
+            getshuxing.ShowProperties(Me.Handle, mllist(ListView1.SelectedIndices.Item(0)))
         Catch ex As Exception
         End Try
     End Sub

@@ -42,7 +42,7 @@ Public Class getshuxing
     ''' <summary>
     ''' 显示文件的属性对话框，返回 ShellExecuteEx 的结果
     ''' </summary>
-    Public Shared Function ShowPropertie(ByVal hwnd As IntPtr, ByVal filename As String) As Boolean
+    Public Shared Function ShowProperties(ByVal hwnd As IntPtr, ByVal filename As String) As Boolean
         Dim info As New SHELLEXECUTEINFO()
         info.cbSize = Marshal.SizeOf(info)
         ' SEE_MASK_INVOKEIDLIST lets the shell run the "properties" verb of the file's context menu.

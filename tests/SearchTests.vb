@@ -30,7 +30,7 @@ Public Class SearchTests
     Private Function Search(keyword As String) As String()
         form.TextBox1.Text = keyword
         If form.RadioButton3.Checked = False Then Field("r").SetValue(form, New Regex(keyword))
-        form.ProceseDirectory(folder, form.TextBox1.Text)
+        form.ProcessDirectory(folder, form.TextBox1.Text)
         Return form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(item) item.Text).OrderBy(Function(name) name, StringComparer.Ordinal).ToArray()
     End Function
 
@@ -83,7 +83,7 @@ Public Class SearchTests
 
     <Fact>
     Public Sub SearchThreadAddsHitsOnTheWindowThreadOnly()
-        Dim worker As New Threading.Thread(Sub() form.ProceseDirectory(folder, "report"))
+        Dim worker As New Threading.Thread(Sub() form.ProcessDirectory(folder, "report"))
         worker.Start()
         Assert.False(worker.Join(1000))
         Assert.Equal(0, form.ListView1.Items.Count)
@@ -140,9 +140,9 @@ Public Class SearchTests
         Search("notes")
         form.ListView1.Items(0).Selected = True
         form.属性ToolStripMenuItem.PerformClick()
-        Assert.True(getshuxing.ShowPropertie(form.Handle, Paths(0)))
+        Assert.True(getshuxing.ShowProperties(form.Handle, Paths(0)))
         File.Delete(Paths(0))
-        Assert.False(getshuxing.ShowPropertie(form.Handle, Paths(0)))
+        Assert.False(getshuxing.ShowProperties(form.Handle, Paths(0)))
     End Sub
 
 End Class
